@@ -163,7 +163,7 @@ Module Startup
         Dim _StartValue As String
         Dim _SV, _SVMin, _SVSec As TimeSpan
 
-        _rgSubKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Ultimate Stopwatch\", True)
+        _rgSubKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Ultimate Stopwatch", True)
 
         ' On first run the module defaults are saved before they are read. Removing the marker
         ' keeps later runs from overwriting the user's settings.
