@@ -971,7 +971,7 @@ Public Class Timer_Form
     Private Sub Menu_Help_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_Help.Click
 
         ' The help file is expected beside the executable.
-        System.Windows.Forms.Help.ShowHelp(Me, Application.StartupPath & "\stopwatch.chm")
+        System.Windows.Forms.Help.ShowHelp(Me, IO.Path.Combine(Application.StartupPath, "stopwatch.chm"))
 
     End Sub
 
