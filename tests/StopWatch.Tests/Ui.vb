@@ -1,18 +1,67 @@
 ''' <summary>Runs form code on a thread of its own, as the program's UI thread runs it.</summary>
 Friend Module Ui
+    ''' <summary>
+    ''' Starts from the module defaults with a new clock in Startup.TimerForm, runs the action, then
+    ''' closes the forms it opened.
+    ''' </summary>
     Function Run(ByVal Action As Action) As Task
         Dim Done As New TaskCompletionSource(Of Boolean)
         Dim UiThread As New Threading.Thread(
             Sub()
+                Dim Failure As Exception = Nothing
                 Try
+                    Startup.ResultsCollection = New Collection
+                    Startup.TimerState = "Stop"
+                    Startup.StopwatchMode = True
+                    Startup.StartValue = TimeSpan.Zero
+                    Startup.StopWatchUseStartTime = CheckState.Unchecked
+                    Startup.ShowResults = False
+                    Startup.ShowControls = False
+                    Startup.TimerForm = New Timer_Form
                     Action()
-                    Done.SetResult(True)
                 Catch ex As Exception
-                    Done.SetException(ex)
+                    Failure = ex
+                Finally
+                    Startup.TimerForm.Timer.Stop()
+                    Threading.Thread.Sleep(50) ' lets a running ProcessCounter finish
+                    For Each Open As Form In {Startup.TimerForm, Startup.ControlsForm, Startup.ResultsForm}
+                        If Open IsNot Nothing Then Open.Dispose()
+                    Next
+                    Startup.ControlsForm = Nothing
+                    Startup.ResultsForm = Nothing
                 End Try
+                If Failure Is Nothing Then Done.SetResult(True) Else Done.SetException(Failure)
             End Sub)
         UiThread.SetApartmentState(Threading.ApartmentState.STA)
         UiThread.Start()
         Return Done.Task
+    End Function
+
+    ''' <summary>Processes the thread's messages until the condition holds or the seconds run out.</summary>
+    Sub PumpUntil(ByVal Condition As Func(Of Boolean), Optional ByVal Seconds As Double = 5)
+        Dim Until As Date = Now.AddSeconds(Seconds)
+        Do Until Condition() Or Now > Until
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
+    ''' <summary>Answers the next modal dialog of the given kind from inside its own message loop.</summary>
+    Sub WhenShown(Of T As Form)(ByVal Answer As Action(Of T))
+        Dim Poll As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler Poll.Tick,
+            Sub()
+                Dim Shown As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                If Shown IsNot Nothing AndAlso Shown.Visible Then
+                    Poll.Dispose()
+                    Answer(Shown)
+                End If
+            End Sub
+        Poll.Start()
+    End Sub
+
+    ''' <summary>The result recorded at the 1-based position.</summary>
+    Function Result(ByVal Index As Integer) As ResultTime
+        Return Startup.ResultsCollection(Index)
     End Function
 End Module
