@@ -2,7 +2,7 @@
 # Builds the program and its tests, and runs the tests under Xvfb with a registry of their own.
 set -e
 cd "$(dirname "$0")"
-. ./deps.sh mono-devel xvfb xauth
+. ./deps.sh mono-devel xvfb xauth xdotool
 dotnet build tests/StopWatch.Tests/StopWatch.Tests.vbproj -nologo -v q
 export HOME=$(mktemp -d)
 set +e

@@ -95,7 +95,6 @@ Public Class PanelTests
 
     <Fact>
     Public Async Function HidingTheProgramSetsOpacityZeroAndShowingRestoresTheOptionsOpacity() As Task
-        Dim KeyDown As Message = Message.Create(IntPtr.Zero, &H100, New IntPtr(Keys.F7), IntPtr.Zero)
         Await Ui.Run(
             Sub()
                 Startup.ShowHideAppHotkey = "F7"
@@ -103,10 +102,10 @@ Public Class PanelTests
                 Startup.TimerForm.Menu_Results.PerformClick()
                 For Each Fade As CheckState In {CheckState.Unchecked, CheckState.Checked}
                     Startup.FadeGUI = Fade
-                    Startup.TimerForm.GlobalHook_Start.PreFilterMessage(KeyDown)
+                    Ui.Press(Keys.F7)
                     Assert.Equal(0, Startup.TimerForm.Opacity)
                     Assert.Equal(0, Startup.ResultsForm.Opacity)
-                    Startup.TimerForm.GlobalHook_Start.PreFilterMessage(KeyDown)
+                    Ui.Press(Keys.F7)
                     Assert.Equal(0.8, Startup.TimerForm.Opacity, 3)
                     Assert.Equal(0.8, Startup.ResultsForm.Opacity, 3)
                 Next

@@ -22,13 +22,14 @@ Friend Module Ui
                 Catch ex As Exception
                     Failure = ex
                 Finally
-                    Startup.TimerForm.Timer.Stop()
+                    Startup.TimerForm?.Timer.Stop()
                     Threading.Thread.Sleep(50) ' lets a running ProcessCounter finish
-                    For Each Open As Form In {Startup.TimerForm, Startup.ControlsForm, Startup.ResultsForm}
+                    For Each Open As Form In {Startup.TimerForm, Startup.ControlsForm, Startup.ResultsForm, Startup.SplashForm}
                         If Open IsNot Nothing Then Open.Dispose()
                     Next
                     Startup.ControlsForm = Nothing
                     Startup.ResultsForm = Nothing
+                    Startup.SplashForm = Nothing
                 End Try
                 If Failure Is Nothing Then Done.SetResult(True) Else Done.SetException(Failure)
             End Sub)
@@ -46,18 +47,23 @@ Friend Module Ui
         Loop
     End Sub
 
-    ''' <summary>Answers the next modal dialog of the given kind from inside its own message loop.</summary>
-    Sub WhenShown(Of T As Form)(ByVal Answer As Action(Of T))
+    ''' <summary>Answers the next modal dialog of the given kind (and title) from inside its own message loop.</summary>
+    Sub WhenShown(Of T As Form)(ByVal Answer As Action(Of T), Optional ByVal Title As String = Nothing)
         Dim Poll As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler Poll.Tick,
             Sub()
-                Dim Shown As T = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+                Dim Shown As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(F) Title Is Nothing OrElse F.Text = Title)
                 If Shown IsNot Nothing AndAlso Shown.Visible Then
                     Poll.Dispose()
                     Answer(Shown)
                 End If
             End Sub
         Poll.Start()
+    End Sub
+
+    ''' <summary>A key-down message, as a key pressed in the program reaches the clock's global hook.</summary>
+    Sub Press(ByVal Key As Keys)
+        Startup.TimerForm.GlobalHook_Start.PreFilterMessage(Message.Create(IntPtr.Zero, &H100, New IntPtr(Key), IntPtr.Zero))
     End Sub
 
     ''' <summary>The result recorded at the 1-based position.</summary>
