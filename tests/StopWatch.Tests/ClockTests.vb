@@ -125,8 +125,7 @@ Public Class ClockTests
             Sub()
                 Startup.TimerForm.Show()
                 Startup.TimerForm.Location = New Point(123, 45)
-                GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
-                    Invoke(Startup.TimerForm, {New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)})
+                Ui.Raise(Startup.TimerForm, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
             End Sub)
         Startup.LastLocationX = 0
         Startup.LastLocationY = 0

@@ -8,16 +8,15 @@ Public Class SettingsTests
 
     <Fact>
     Public Async Function OptionsOkStoresEveryHotkeyAsPressedInStartupAndTheRegistry() As Task
-        Dim KeyDown = Sub(Box As Control, Key As Keys) GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Box, {New KeyEventArgs(Key)})
         Await Ui.Run(
             Sub()
                 Ui.WhenShown(Of Options_Form)(
                     Sub(Options)
                         Assert.Equal("F9", Options.MtHotkeyBox_Start.Text)
                         Assert.Equal("Ctrl+Shift+H", Options.MtHotkeyBox_ALL.Text)
-                        KeyDown(Options.MtHotkeyBox_Start, Keys.F5 Or Keys.Control Or Keys.Shift)
+                        Ui.Raise(Options.MtHotkeyBox_Start, "OnKeyDown", New KeyEventArgs(Keys.F5 Or Keys.Control Or Keys.Shift))
                         Assert.Equal("Ctrl+Shift+F5", Options.MtHotkeyBox_Start.Text)
-                        KeyDown(Options.MtHotkeyBox_ALL, Keys.A Or Keys.Alt)
+                        Ui.Raise(Options.MtHotkeyBox_ALL, "OnKeyDown", New KeyEventArgs(Keys.A Or Keys.Alt))
                         Options.CheckBox_LapEnabled.Checked = False
                         Options.Button_OK.PerformClick()
                     End Sub)

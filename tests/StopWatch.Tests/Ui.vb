@@ -66,6 +66,11 @@ Friend Module Ui
         Startup.TimerForm.GlobalHook_Start.PreFilterMessage(Message.Create(IntPtr.Zero, &H100, New IntPtr(Key), IntPtr.Zero))
     End Sub
 
+    ''' <summary>Raises a control's own event (OnMouseUp, OnKeyDown...) as a real mouse or key would.</summary>
+    Sub Raise(ByVal Target As Control, ByVal Handler As String, ByVal Args As EventArgs)
+        GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
+    End Sub
+
     ''' <summary>The result recorded at the 1-based position.</summary>
     Function Result(ByVal Index As Integer) As ResultTime
         Return Startup.ResultsCollection(Index)
