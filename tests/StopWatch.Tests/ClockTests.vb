@@ -116,7 +116,7 @@ Public Class ClockTests
                 Startup.TimerForm.Menu_StartTime.PerformClick()
             End Sub)
         Assert.Equal(New TimeSpan(1, 2, 3), Startup.StartValue)
-        Assert.Equal("01:02:03", Microsoft.Win32.Registry.CurrentUser.OpenSubKey("SOFTWARE\" & Startup.PRODUCT_NAME).GetValue("StartValue"))
+        Assert.Equal("01:02:03", Ui.Prefs().GetValue("StartValue"))
     End Function
 
     <Fact>

@@ -2,10 +2,6 @@ Imports Microsoft.Win32
 
 Public Class SettingsTests
 
-    Private Shared Function Prefs() As RegistryKey
-        Return Registry.CurrentUser.CreateSubKey("SOFTWARE\" & Startup.PRODUCT_NAME)
-    End Function
-
     <Fact>
     Public Async Function OptionsOkStoresEveryHotkeyAsPressedInStartupAndTheRegistry() As Task
         Await Ui.Run(
@@ -26,9 +22,9 @@ Public Class SettingsTests
             Assert.Equal("Ctrl+Shift+F5", Startup.StartHotkey)
             Assert.Equal("Alt+A", Startup.ShowHideAppHotkey)
             Assert.Equal(CheckState.Unchecked, Startup.LapHotkeyEnabled)
-            Assert.Equal("Ctrl+Shift+F5", Prefs().GetValue("StartHotkey"))
-            Assert.Equal("Alt+A", Prefs().GetValue("ShowHideAppHotkey"))
-            Assert.Equal("Unchecked", Prefs().GetValue("LapHotkeyEnabled"))
+            Assert.Equal("Ctrl+Shift+F5", Ui.Prefs().GetValue("StartHotkey"))
+            Assert.Equal("Alt+A", Ui.Prefs().GetValue("ShowHideAppHotkey"))
+            Assert.Equal("Unchecked", Ui.Prefs().GetValue("LapHotkeyEnabled"))
             Assert.True(Startup.TimerForm.GlobalHook_Start.Enabled)
         Finally
             Startup.StartHotkey = "F9"
@@ -64,15 +60,15 @@ Public Class SettingsTests
         Assert.True(Warned)
         Assert.Equal("F9", Startup.StartHotkey)
         Assert.Equal("F8", Startup.LapHotkey)
-        Assert.Equal("F9", Prefs().GetValue("StartHotkey", "F9"))
+        Assert.Equal("F9", Ui.Prefs().GetValue("StartHotkey", "F9"))
     End Function
 
     <Fact>
     Public Sub TheFirstRunWritesTheDefaultsAndRemovesTheMarker()
         Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\" & Startup.PRODUCT_NAME, False)
-        Prefs().SetValue("Just Installed", "True")
+        Ui.Prefs().SetValue("Just Installed", "True")
         Startup.ReadPrefs()
-        Dim Key As RegistryKey = Prefs()
+        Dim Key As RegistryKey = Ui.Prefs()
         Assert.Null(Key.GetValue("Just Installed"))
         Assert.Equal("F9", Key.GetValue("StartHotkey"))
         Assert.Equal("Ctrl+Shift+C", Key.GetValue("ShowControlsHotkey"))
@@ -112,7 +108,7 @@ Public Class SettingsTests
         Try
             SetAll(Written)
             Startup.WritePrefs()
-            Assert.Equal("23:59:58", Prefs().GetValue("StartValue"))
+            Assert.Equal("23:59:58", Ui.Prefs().GetValue("StartValue"))
             SetAll(Defaults)
             Startup.ReadPrefs()
             Assert.Equal(Written, Settings())

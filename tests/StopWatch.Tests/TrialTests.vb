@@ -5,13 +5,13 @@ Public Class TrialTests
     ''' <summary>Puts the licence stand-in's first run the given number of days back.</summary>
     Private Shared Sub FirstRunDaysAgo(ByVal Days As Integer)
         Registry.CurrentUser.CreateSubKey("Software\USReg\" & Startup.PRODUCT_NAME).SetValue("FirstRun", Date.Today.AddDays(-Days).ToString("yyyy-MM-dd"))
-        Startup.LC = New USReg.License With {.ProductName = Startup.PRODUCT_NAME, .TrialDays = Startup.TRIAL_DAYS}
+        Ui.UseLicence()
     End Sub
 
     <Fact>
     Public Async Function TheStartShowsTheReminderThenTheSplashThenTheClock() As Task
         Registry.CurrentUser.DeleteSubKeyTree("Software\USReg", False)
-        Registry.CurrentUser.CreateSubKey("SOFTWARE\" & Startup.PRODUCT_NAME).SetValue("Just Installed", "True") ' as start.sh leaves it
+        Ui.Prefs().SetValue("Just Installed", "True") ' as start.sh leaves it
         Dim Seen As New List(Of String)
         Await Ui.Run(
             Sub()
@@ -96,7 +96,7 @@ Public Class TrialTests
 
     <Fact>
     Public Async Function AboutShowsTheSplashWithItsCloseButtonAndDoesNotCloseByItself() As Task
-        Startup.LC = New USReg.License With {.ProductName = Startup.PRODUCT_NAME, .TrialDays = Startup.TRIAL_DAYS}
+        Ui.UseLicence()
         Await Ui.Run(
             Sub()
                 Startup.TimerForm.Menu_About.PerformClick()

@@ -71,6 +71,16 @@ Friend Module Ui
         GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
 
+    ''' <summary>The program's settings key in the current user's registry.</summary>
+    Function Prefs() As Microsoft.Win32.RegistryKey
+        Return Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\" & Startup.PRODUCT_NAME)
+    End Function
+
+    ''' <summary>The licence as Startup.main sets it up.</summary>
+    Sub UseLicence()
+        Startup.LC = New USReg.License With {.ProductName = Startup.PRODUCT_NAME, .TrialDays = Startup.TRIAL_DAYS}
+    End Sub
+
     ''' <summary>The result recorded at the 1-based position.</summary>
     Function Result(ByVal Index As Integer) As ResultTime
         Return Startup.ResultsCollection(Index)
