@@ -79,6 +79,7 @@ Public Class TrialTests
 
     <Fact>
     Public Async Function RegistrationRefusesAnyNameAndCode() As Task
+        Ui.UseLicence()
         Await Ui.Run(
             Sub()
                 For Each Entry As String In {"", "Someone"}

@@ -2,7 +2,7 @@
 Friend Module Ui
     ''' <summary>
     ''' Starts from the module defaults with a new clock in Startup.TimerForm, runs the action, then
-    ''' closes the forms it opened.
+    ''' closes the forms it opened, also when it fails, so that no later WhenShown finds one of them.
     ''' </summary>
     Function Run(ByVal Action As Action) As Task
         Dim Done As New TaskCompletionSource(Of Boolean)
@@ -24,7 +24,7 @@ Friend Module Ui
                 Finally
                     Startup.TimerForm?.Timer.Stop()
                     Threading.Thread.Sleep(50) ' lets a running ProcessCounter finish
-                    For Each Open As Form In {Startup.TimerForm, Startup.ControlsForm, Startup.ResultsForm, Startup.SplashForm}
+                    For Each Open As Form In Application.OpenForms.Cast(Of Form)().Concat({Startup.TimerForm, Startup.ControlsForm, Startup.ResultsForm, Startup.SplashForm}).ToList()
                         If Open IsNot Nothing Then Open.Dispose()
                     Next
                     Startup.ControlsForm = Nothing
