@@ -42,6 +42,7 @@ Public Class Results_Form
 		' Loop through the Collections objects.
 		For Each ResultLine In ResultsCollection
 			NumResults = NumResults + 1
+			Neg = False
 
 			' Parse the result into a string.
 			TimeArray(0) = ResultLine.Delta.Hours

@@ -65,77 +65,85 @@ Public Class SaveProgress_Form
             ProgressBar_Save.Value = 0
 
             'Begin Save Procedure
-            For Each myResult In ResultsCollection
-                'Display progress
-                IDcount += 1
-                ' Value climbs to Count, which equals Maximum; an empty collection writes only the
-                ' header line.
-                ProgressBar_Save.Value = IDcount
-                NegativeTime = False
+            ' A write that fails (a full disk) still closes the file, and is reported like a file that
+            ' can't be made.
+            Try
+                Using ResultsTextFile
+                    For Each myResult In ResultsCollection
+                        'Display progress
+                        IDcount += 1
+                        ' Value climbs to Count, which equals Maximum; an empty collection writes only the
+                        ' header line.
+                        ProgressBar_Save.Value = IDcount
+                        NegativeTime = False
 
-                ' A negative TimeSpan has all its non-zero components negative, so each is made
-                ' positive and a single minus sign is written in front.
-                Deltas(0) = myResult.Delta.Hours
-                If Deltas(0) < 0 Then
-                    Deltas(0) = Deltas(0) * -1
-                    NegativeTime = True
-                End If
+                        ' A negative TimeSpan has all its non-zero components negative, so each is made
+                        ' positive and a single minus sign is written in front.
+                        Deltas(0) = myResult.Delta.Hours
+                        If Deltas(0) < 0 Then
+                            Deltas(0) = Deltas(0) * -1
+                            NegativeTime = True
+                        End If
 
-                Deltas(1) = myResult.Delta.Minutes
-                If Deltas(1) < 0 Then
-                    Deltas(1) = Deltas(1) * -1
-                    NegativeTime = True
-                End If
+                        Deltas(1) = myResult.Delta.Minutes
+                        If Deltas(1) < 0 Then
+                            Deltas(1) = Deltas(1) * -1
+                            NegativeTime = True
+                        End If
 
-                Deltas(2) = myResult.Delta.Seconds
-                If Deltas(2) < 0 Then
-                    Deltas(2) = Deltas(2) * -1
-                    NegativeTime = True
-                End If
+                        Deltas(2) = myResult.Delta.Seconds
+                        If Deltas(2) < 0 Then
+                            Deltas(2) = Deltas(2) * -1
+                            NegativeTime = True
+                        End If
 
-                ' Milliseconds are padded to four digits and two are taken from index 1, giving
-                ' hundredths: 456 gives "0456", then "45".
-                Deltas(3) = myResult.Delta.Milliseconds
-                If Deltas(3) < 0 Then
-                    Deltas(3) = Deltas(3) * -1
-                    NegativeTime = True
-                End If
+                        ' Milliseconds are padded to four digits and two are taken from index 1, giving
+                        ' hundredths: 456 gives "0456", then "45".
+                        Deltas(3) = myResult.Delta.Milliseconds
+                        If Deltas(3) < 0 Then
+                            Deltas(3) = Deltas(3) * -1
+                            NegativeTime = True
+                        End If
 
-                'Work out the difference
-                timedifference = Deltas(0).ToString & ":" & Deltas(1).ToString("00") & ":" & _
-                Deltas(2).ToString("00") & "." & Deltas(3).ToString("0000").Substring(1, 2)
+                        'Work out the difference
+                        timedifference = Deltas(0).ToString & ":" & Deltas(1).ToString("00") & ":" & _
+                        Deltas(2).ToString("00") & "." & Deltas(3).ToString("0000").Substring(1, 2)
 
-                'Make Negative times Show
-                If NegativeTime = True Then
-                    timedifference = "-" & timedifference
-                End If
+                        'Make Negative times Show
+                        If NegativeTime = True Then
+                            timedifference = "-" & timedifference
+                        End If
 
-                LineOut = IDcount.ToString.PadRight(5)
-                LineOut &= (myResult.TimeSpan.Hours.ToString & ":" & myResult.TimeSpan.Minutes.ToString("00") & ":" & _
-                myResult.TimeSpan.Seconds.ToString("00") & ":" & myResult.TimeSpan.Milliseconds.ToString("0000").Substring(1, 2)).PadRight(20)
-                LineOut &= timedifference.PadRight(20)
+                        LineOut = IDcount.ToString.PadRight(5)
+                        LineOut &= (myResult.TimeSpan.Hours.ToString & ":" & myResult.TimeSpan.Minutes.ToString("00") & ":" & _
+                        myResult.TimeSpan.Seconds.ToString("00") & ":" & myResult.TimeSpan.Milliseconds.ToString("0000").Substring(1, 2)).PadRight(20)
+                        LineOut &= timedifference.PadRight(20)
 
-                Dim FirstResult As ResultTime
-                Dim TotalfromStart, FirstDelta As Double
+                        Dim FirstResult As ResultTime
+                        Dim TotalfromStart, FirstDelta As Double
 
-                If StopwatchMode Then
-                    FirstResult = ResultsCollection(ResultsCollection.Count)
-                    ' A 30 s delta against a 120 s result at index Count gives 25.
-                    TotalfromStart = myResult.Delta.TotalSeconds / FirstResult.TimeSpan.TotalSeconds * 100
-                    LineOut &= TotalfromStart.ToString(0) & "%".PadRight(15)
-                Else
-                    FirstResult = ResultsCollection(1)  'First Result is the Reference Timer
-                    ' Deltas are negated in this mode, so -30 s against a 120 s reference gives
-                    ' 25.
-                    FirstDelta = myResult.Delta.TotalSeconds * -1
-                    TotalfromStart = FirstDelta / FirstResult.TimeSpan.TotalSeconds * 100
-                    LineOut &= TotalfromStart.ToString(0) & "%".PadRight(15)
-                End If
+                        If StopwatchMode Then
+                            FirstResult = ResultsCollection(ResultsCollection.Count)
+                            ' A 30 s delta against a 120 s result at index Count gives 25.
+                            TotalfromStart = myResult.Delta.TotalSeconds / FirstResult.TimeSpan.TotalSeconds * 100
+                            LineOut &= TotalfromStart.ToString(0) & "%".PadRight(15)
+                        Else
+                            FirstResult = ResultsCollection(1)  'First Result is the Reference Timer
+                            ' Deltas are negated in this mode, so -30 s against a 120 s reference gives
+                            ' 25.
+                            FirstDelta = myResult.Delta.TotalSeconds * -1
+                            TotalfromStart = FirstDelta / FirstResult.TimeSpan.TotalSeconds * 100
+                            LineOut &= TotalfromStart.ToString(0) & "%".PadRight(15)
+                        End If
 
-                'Aligning the Identifier String Above with PadRight method of string class
-                ResultsTextFile.WriteLine(LineOut)
-            Next
-            ResultsTextFile.Close()
+                        'Aligning the Identifier String Above with PadRight method of string class
+                        ResultsTextFile.WriteLine(LineOut)
+                    Next
+                    ResultsTextFile.Close()
+                End Using
+            Catch exc As Exception
+                MsgBox(exc.Message)
+            End Try
             Close()
 
         Else

@@ -169,6 +169,7 @@ Module Startup
         ' keeps later runs from overwriting the user's settings.
         If Not _rgSubKey.GetValue("Just Installed") Is Nothing Then
             Call WritePrefs()
+            _rgSubKey.Close()
             _rgSubKey = Registry.CurrentUser.OpenSubKey("SOFTWARE\Ultimate Stopwatch", True)
 
             Try
@@ -274,7 +275,9 @@ Module Startup
         Dim _rgKey As Microsoft.Win32.RegistryKey
 
         _rgKey = Registry.CurrentUser.OpenSubKey("SOFTWARE", True)
+        Dim _rgSoftwareKey As Microsoft.Win32.RegistryKey = _rgKey
         _rgKey = _rgKey.CreateSubKey("Ultimate StopWatch")
+        _rgSoftwareKey.Close()
 
         _rgKey.SetValue("LapTimeColor", LapTimeColor.ToArgb)
         _rgKey.SetValue("StopTimeColor", StopTimeColor.ToArgb)

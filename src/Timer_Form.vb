@@ -105,11 +105,11 @@ Public Class Timer_Form
 #Region " Timer Functions "
 
     ''' <summary>
-    ''' The Timer ticks every 10 ms as set in the designer. Each tick queues a separate
-    ''' ProcessCounter call on the thread pool, so several calls can run at the same time.
+    ''' The Timer ticks every 10 ms as set in the designer. Each tick runs ProcessCounter on the UI
+    ''' thread, one call at a time, since it changes the pictures, menus and results list.
     ''' </summary>
     Private Sub Timer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer.Tick
-        System.Threading.ThreadPool.QueueUserWorkItem(AddressOf ProcessCounter)
+        ProcessCounter(Nothing)
     End Sub
 
     Private Sub ProcessCounter(ByVal NOTUSED As Object)
@@ -155,8 +155,8 @@ Public Class Timer_Form
         TimeBreakdown(3) = CType(CurrentTime.Minutes.ToString("00").Substring(1, 1), Short)
         TimeBreakdown(4) = CType(CurrentTime.Seconds.ToString("00").Substring(0, 1), Short)
         TimeBreakdown(5) = CType(CurrentTime.Seconds.ToString("00").Substring(1, 1), Short)
-        TimeBreakdown(6) = CType(CurrentTime.Milliseconds.ToString("00").Substring(0, 1), Short)
-        TimeBreakdown(7) = CType(CurrentTime.Milliseconds.ToString("00").Substring(1, 1), Short)
+        TimeBreakdown(6) = CType(CurrentTime.Milliseconds.ToString("000").Substring(0, 1), Short)
+        TimeBreakdown(7) = CType(CurrentTime.Milliseconds.ToString("000").Substring(1, 1), Short)
 
         For Each i As Short In TimeBreakdown
             ' A digit is redrawn only when it changed, when the state is Stop, or when more than a
@@ -201,6 +201,7 @@ Public Class Timer_Form
         Dim icon1 As New System.Drawing.Icon(streamReader1.BaseStream)
         Dim bitmap1 As Bitmap = icon1.ToBitmap
         bitmap1.MakeTransparent(Color.Magenta)
+        icon1.Dispose()
         Dim bitmap2 As Bitmap = bitmap1
         streamReader1.Close()
         streamReader1 = Nothing
@@ -463,9 +464,9 @@ Public Class Timer_Form
                 System.Threading.ThreadPool.GetMaxThreads(IndexCompare, CompletionPortThreads2)
             Loop
             ' Pause_Timer spins here until the thread pool's available worker count reaches its
-            ' maximum, that is, until no ProcessCounter work item queued by Timer_Tick is still
-            ' running. Only then does the pause total get updated. The maximum is re-read on each
-            ' pass, and the loop does not yield while it waits.
+            ' maximum, that is, until no work item is still running on the pool. Only then does the
+            ' pause total get updated. The maximum is re-read on each pass, and the loop does not
+            ' yield while it waits.
             PausedTime = PausedTime.Add(TimePause.Subtract(TimeStart))
             Me.IsPaused = True
             Startup.TimerState = "Pause"
@@ -774,6 +775,7 @@ Public Class Timer_Form
         For Each LastTimestamp In Startup.ResultsCollection
 
             intCount += 1S
+            bolMinus = False
 
             strDelta_(0) = CType(LastTimestamp.Delta.Hours, Short)
             If strDelta_(0) < 0 Then

@@ -81,14 +81,29 @@ Public Class ClockTests
                 Assert.False(Startup.StopwatchMode)
                 Assert.Equal(TimeSpan.FromSeconds(1), Startup.StartValue)
 
+                Startup.TimerForm.Menu_Controls.PerformClick()
+                Dim StoppedOn As Threading.Thread = Nothing
+                AddHandler Startup.ControlsForm.Button_Start.EnabledChanged, Sub() StoppedOn = Threading.Thread.CurrentThread
                 Startup.TimerForm.Menu_Start.PerformClick()
                 Ui.PumpUntil(Function() Startup.TimerState = "Stop")
                 Ui.PumpUntil(Function() False, 0.2)
+                Assert.Same(Threading.Thread.CurrentThread, StoppedOn) ' the stop at zero runs on the UI thread
             End Sub)
         Assert.Equal(2, Startup.ResultsCollection.Count)
         Assert.InRange(Ui.Result(1).TimeSpan.TotalSeconds, 0.9, 1)
         Assert.Equal("Stop", Ui.Result(2).Type)
         Assert.Equal(TimeSpan.Zero, Ui.Result(2).TimeSpan)
+    End Function
+
+    <Fact>
+    Public Async Function TheDisplayShowsHundredthsOfASecond() As Task
+        Await Ui.Run(
+            Sub()
+                Dim Clock As Timer_Form = Startup.TimerForm
+                Clock.Reset_Timer(New TimeSpan(0, 0, 0, 5, 50)) ' 00:00:05.05
+                Assert.Equal(Ui.Pixels(Clock.Hour1_Pic), Ui.Pixels(Clock.Dec1_Pic))
+                Assert.Equal(Ui.Pixels(Clock.Sec2_Pic), Ui.Pixels(Clock.Dec2_Pic))
+            End Sub)
     End Function
 
     <Fact>

@@ -47,7 +47,7 @@ Public Class PanelTests
 
     <Fact>
     Public Async Function CopyToClipboardPutsTheHeaderAndOneLinePerResult() As Task
-        Dim Copied As String = Nothing
+        Dim Copied As String = Nothing, Signed As String = Nothing
         Await Ui.Run(
             Sub()
                 Startup.TimerForm.Menu_Results.PerformClick()
@@ -56,7 +56,18 @@ Public Class PanelTests
                 Startup.TimerForm.Menu_Stop.PerformClick()
                 Startup.ResultsForm.Button_Clipboard.PerformClick()
                 Copied = Clipboard.GetText()
+
+                ' A row's sign is its own delta's, whatever the row before it showed.
+                Startup.ResultsCollection = New Collection
+                Startup.ResultsCollection.Add(New ResultTime With {.TimeSpan = TimeSpan.FromSeconds(10)})
+                Startup.ResultsCollection.Add(New ResultTime With {.TimeSpan = TimeSpan.FromSeconds(8), .Delta = TimeSpan.FromSeconds(-2)})
+                Startup.ResultsCollection.Add(New ResultTime With {.TimeSpan = TimeSpan.FromSeconds(9), .Delta = TimeSpan.FromSeconds(1)})
+                Startup.ResultsForm.Button_Clipboard.PerformClick()
+                Signed = Clipboard.GetText()
             End Sub)
+        Dim SignedLines As String() = Signed.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.StartsWith("2    0:00:08:00          -0:00:02.00", SignedLines(2))
+        Assert.StartsWith("3    0:00:09:00          0:00:01.00", SignedLines(3))
         Dim Lines As String() = Copied.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
         Assert.Equal(4, Lines.Length)
         Assert.Equal("#    Time                Delta               % of Total", Lines(0).TrimEnd())

@@ -71,6 +71,13 @@ Friend Module Ui
         GetType(Control).GetMethod(Handler, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, {Args})
     End Sub
 
+    ''' <summary>The picture's image as PNG bytes, to compare what two pictures show.</summary>
+    Function Pixels(ByVal Picture As PictureBox) As Byte()
+        Dim Stream As New IO.MemoryStream
+        Picture.Image.Save(Stream, Imaging.ImageFormat.Png)
+        Return Stream.ToArray()
+    End Function
+
     ''' <summary>The program's settings key in the current user's registry.</summary>
     Function Prefs() As Microsoft.Win32.RegistryKey
         Return Microsoft.Win32.Registry.CurrentUser.CreateSubKey("SOFTWARE\" & Startup.PRODUCT_NAME)
