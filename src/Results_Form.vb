@@ -24,7 +24,6 @@ Public Class Results_Form
 	End Sub
 
 	Private Sub Button_Clipboard_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button_Clipboard.Click
-		Dim sfd As SaveFileDialog = New SaveFileDialog
 		Dim Neg As Boolean = False
 
 		Dim ResultLine As ResultTime = New ResultTime()

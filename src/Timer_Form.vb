@@ -141,7 +141,6 @@ Public Class Timer_Form
     End Sub
 
     Private Sub UpdateTimer(ByVal CurrentTime As TimeSpan)
-        Dim tmpField As Object
         Dim TimeBreakdown(7) As Short
 
         Dim IndexCount As Short = 0
@@ -163,8 +162,7 @@ Public Class Timer_Form
             ' second has passed since the last full refresh. This keeps most ticks from reloading
             ' every icon while still repainting everything about once per second.
             If Not i = TimeBreakdownPrevious(IndexCount) Or Startup.TimerState = "Stop" Or Timenow2.Subtract(LastRefreshTime).TotalSeconds > 1 Then
-                tmpField = GetFieldName(IndexCount)
-                Select Case tmpField
+                Select Case GetFieldName(IndexCount)
                     Case "Hour1"
                         Hour1_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
                     Case "Hour2"
@@ -202,10 +200,9 @@ Public Class Timer_Form
         Dim bitmap1 As Bitmap = icon1.ToBitmap
         bitmap1.MakeTransparent(Color.Magenta)
         icon1.Dispose()
-        Dim bitmap2 As Bitmap = bitmap1
         streamReader1.Close()
         streamReader1 = Nothing
-        Return bitmap2
+        Return bitmap1
     End Function
     ''' <summary>
     ''' The index order must match the TimeBreakdown layout in UpdateTimer (0–1 hours, 2–3 minutes,
@@ -237,8 +234,7 @@ Public Class Timer_Form
     ''' updated only if it has been created.
     ''' </summary>
     Friend Sub SetMenuState(ByVal State As Object)
-        Dim tmpState As Object = State
-        Select Case tmpState
+        Select Case State
             Case "Start" ' Running
                 Menu_Start.Enabled = False
                 Menu_Pause.Enabled = True
@@ -675,8 +671,7 @@ Public Class Timer_Form
         Startup.StopwatchMode = False
         Menu_CountdownClock.Checked = True
         Menu_Stopwatch.Checked = False
-        Dim Countdown_Form = New StartTimeSelect_Form
-        Startup.CountdownTimeForm = Countdown_Form
+        Startup.CountdownTimeForm = New StartTimeSelect_Form
         Startup.CountdownTimeForm.ShowDialog(Me)
         Reset_Timer(Startup.StartValue)
         Startup.WritePrefs()
@@ -691,8 +686,7 @@ Public Class Timer_Form
         ' In stopwatch mode a start value is asked for only when the start-time option is on.
         ' Otherwise the display starts from zero.
         If Startup.StopWatchUseStartTime = CheckState.Checked Then
-            Dim Countdown_Form = New StartTimeSelect_Form
-            Startup.CountdownTimeForm = Countdown_Form
+            Startup.CountdownTimeForm = New StartTimeSelect_Form
             Startup.CountdownTimeForm.ShowDialog(Me)
             Reset_Timer(Startup.StartValue)
         Else
@@ -862,8 +856,7 @@ Public Class Timer_Form
         If Not Startup.ControlsForm Is Nothing Then ControlsVisible = True : ControlsLocation = Startup.ControlsForm.Location
         If Startup.ShowResults Then
             If Startup.ResultsForm Is Nothing Then
-                Dim Results_Form1 As New Results_Form
-                Startup.ResultsForm = Results_Form1
+                Startup.ResultsForm = New Results_Form
             End If
             Startup.DoShowControls = True
             Menu_Results.Checked = True
@@ -909,8 +902,7 @@ Public Class Timer_Form
         If Not Startup.ResultsForm Is Nothing Then ResultsVisible = True
         If Startup.ShowControls Then
             If Startup.ControlsForm Is Nothing Then
-                Dim Controls_Form1 As New Controls_Form
-                Startup.ControlsForm = Controls_Form1
+                Startup.ControlsForm = New Controls_Form
             End If
             Startup.DoShowControls = True
             Menu_Controls.Checked = True
@@ -937,8 +929,7 @@ Public Class Timer_Form
 #Region " Show Start Time "
 
     Private Sub Menu_StartTime_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_StartTime.Click
-        Dim Start_Time As New StartTimeSelect_Form
-        Startup.CountdownTimeForm = Start_Time
+        Startup.CountdownTimeForm = New StartTimeSelect_Form
         Startup.CountdownTimeForm.ShowDialog(Me)
     End Sub
 
@@ -951,8 +942,7 @@ Public Class Timer_Form
 
     Private Sub Menu_About_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu_About.Click
 
-        Dim Splash_Form1 As New Splash_Form
-        Startup.SplashForm = Splash_Form1
+        Startup.SplashForm = New Splash_Form
         ' The splash form is reused as the About box: the close button is shown and its auto-close
         ' timer is turned off.
         Startup.SplashForm.Button_Close.Visible = True
