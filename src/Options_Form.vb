@@ -72,7 +72,7 @@ Public Class Options_Form
         TrackBar_Opacity.Value = Startup.GUIOpacity
         ' The Scroll handler only runs on user moves, so the label is filled here once, e.g. 80
         ' gives "80%".
-        Label_Opacity.Text = CStr(TrackBar_Opacity.Value & "%")
+        Label_Opacity.Text = TrackBar_Opacity.Value & "%"
         CheckBox_StopWatchUseStartTime.CheckState = Startup.StopWatchUseStartTime
         ' Only the Hours, Minutes and Seconds parts are shown. Any days in StartValue are dropped,
         ' and a negative StartValue falls below the controls' minimum of 0.
@@ -222,7 +222,7 @@ Public Class Options_Form
     End Sub
 
     Private Sub TrackBar_Opacity_Scroll(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBar_Opacity.Scroll
-        Label_Opacity.Text = CStr(TrackBar_Opacity.Value & "%")
+        Label_Opacity.Text = TrackBar_Opacity.Value & "%"
     End Sub
 
     ''' <summary>

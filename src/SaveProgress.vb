@@ -126,14 +126,14 @@ Public Class SaveProgress_Form
                             FirstResult = ResultsCollection(ResultsCollection.Count)
                             ' A 30 s delta against a 120 s result at index Count gives 25.
                             TotalfromStart = myResult.Delta.TotalSeconds / FirstResult.TimeSpan.TotalSeconds * 100
-                            LineOut &= TotalfromStart.ToString(0) & "%".PadRight(15)
+                            LineOut &= TotalfromStart.ToString("0") & "%".PadRight(15)
                         Else
                             FirstResult = ResultsCollection(1)  'First Result is the Reference Timer
                             ' Deltas are negated in this mode, so -30 s against a 120 s reference gives
                             ' 25.
                             FirstDelta = myResult.Delta.TotalSeconds * -1
                             TotalfromStart = FirstDelta / FirstResult.TimeSpan.TotalSeconds * 100
-                            LineOut &= TotalfromStart.ToString(0) & "%".PadRight(15)
+                            LineOut &= TotalfromStart.ToString("0") & "%".PadRight(15)
                         End If
 
                         'Aligning the Identifier String Above with PadRight method of string class

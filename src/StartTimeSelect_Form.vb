@@ -8,9 +8,9 @@ Public Class StartTimeSelect_Form
         Me.Close()
 
         ' Calculate Start Value
-        Dim hVal As TimeSpan = TimeSpan.FromHours(CType(NumericUpDown_Hours.Value, Double))
-        Dim mVal As TimeSpan = TimeSpan.FromMinutes(CType(NumericUpDown_Minutes.Value, Double))
-        Dim sVal As TimeSpan = TimeSpan.FromSeconds(CType(NumericUpDown_Seconds.Value, Double))
+        Dim hVal As TimeSpan = TimeSpan.FromHours(NumericUpDown_Hours.Value)
+        Dim mVal As TimeSpan = TimeSpan.FromMinutes(NumericUpDown_Minutes.Value)
+        Dim sVal As TimeSpan = TimeSpan.FromSeconds(NumericUpDown_Seconds.Value)
 
         ' Example: 1 h, 30 min and 15 s give 01:30:15. The 23, 59 and 59 maxima keep the total
         ' under one day.

@@ -180,7 +180,7 @@ Public Class Timer_Form
                     Case "Dec2"
                         Dec2_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
                 End Select
-                TimeBreakdownPrevious(CShort(IndexCount)) = i
+                TimeBreakdownPrevious(IndexCount) = i
             End If
             IndexCount += 1S
         Next
@@ -319,7 +319,7 @@ Public Class Timer_Form
 
         ' Hiding sets opacity to 0 and does not hide the window. ShowHideApp treats an opacity of
         ' exactly 0 as hidden.
-        If Startup.HideGUIAtStartup = CheckState.Checked Then Startup.TimerForm.Opacity = 0S
+        If Startup.HideGUIAtStartup = CheckState.Checked Then Startup.TimerForm.Opacity = 0
     End Sub
 
 
@@ -386,7 +386,7 @@ Public Class Timer_Form
     Friend Sub Reset_Timer(ByVal CounterStartValue As TimeSpan)
 
         Timer.Stop()
-        Me.PausedTime = New TimeSpan
+        Me.PausedTime = TimeSpan.Zero
         Me.IsPaused = False
         UpdateTimer(CounterStartValue)
 
@@ -422,7 +422,7 @@ Public Class Timer_Form
         Startup.ResultsCollection = New Collection
         ' A countdown with a zero or negative start value stays stopped, and no Start result is
         ' recorded. A stopwatch always starts.
-        If Startup.StopwatchMode = True Or Startup.StopwatchMode = False And Startup.StartValue.TotalMilliseconds > New TimeSpan().TotalMilliseconds Then
+        If Startup.StopwatchMode = True Or Startup.StopwatchMode = False And Startup.StartValue.TotalMilliseconds > TimeSpan.Zero.TotalMilliseconds Then
             Me.TimeStart = Now
             Timer.Start()
             Startup.TimerState = "Start"
@@ -810,13 +810,13 @@ Public Class Timer_Form
                     ' In stopwatch mode the percentage is this row's delta over the total time of
                     ' the newest entry. For example, a 30 s lap out of 120 s gives 25%. The format
                     ' "0" rounds to a whole number.
-                    theItem.SubItems.Add(((LastTimestamp.Delta.TotalSeconds / StartingTimeStamp.TimeSpan.TotalSeconds) * 100).ToString(0S) & "%")
+                    theItem.SubItems.Add(((LastTimestamp.Delta.TotalSeconds / StartingTimeStamp.TimeSpan.TotalSeconds) * 100).ToString("0") & "%")
                 Else
                     ' Countdown deltas are negative because the value falls, so they are negated
                     ' and divided by the first entry, which is the starting value. For example, a
                     ' 10:00 start and a lap at 8:00 give 120 / 600 = 20%.
                     StartingTimeStamp = CType(Startup.ResultsCollection(1S), ResultTime)
-                    theItem.SubItems.Add((((LastTimestamp.Delta.TotalSeconds * -1) / StartingTimeStamp.TimeSpan.TotalSeconds) * 100).ToString(0S) & "%")
+                    theItem.SubItems.Add((((LastTimestamp.Delta.TotalSeconds * -1) / StartingTimeStamp.TimeSpan.TotalSeconds) * 100).ToString("0") & "%")
                 End If
             End If
             Select Case LastTimestamp.Type
