@@ -119,21 +119,21 @@ Public Class SaveProgress_Form
                         myResult.TimeSpan.Seconds.ToString("00") & ":" & myResult.TimeSpan.Milliseconds.ToString("0000").Substring(1, 2)).PadRight(20)
                         LineOut &= timedifference.PadRight(20)
 
-                        Dim FirstResult As ResultTime
-                        Dim TotalfromStart, FirstDelta As Double
+                        Dim ReferenceResult As ResultTime
+                        Dim PercentOfTotal, ElapsedSeconds As Double
 
                         If StopwatchMode Then
-                            FirstResult = ResultsCollection(ResultsCollection.Count)
+                            ReferenceResult = ResultsCollection(ResultsCollection.Count)
                             ' A 30 s delta against a 120 s result at index Count gives 25.
-                            TotalfromStart = myResult.Delta.TotalSeconds / FirstResult.TimeSpan.TotalSeconds * 100
-                            LineOut &= TotalfromStart.ToString("0") & "%".PadRight(15)
+                            PercentOfTotal = myResult.Delta.TotalSeconds / ReferenceResult.TimeSpan.TotalSeconds * 100
+                            LineOut &= PercentOfTotal.ToString("0") & "%".PadRight(15)
                         Else
-                            FirstResult = ResultsCollection(1)  'First Result is the Reference Timer
+                            ReferenceResult = ResultsCollection(1)  'First Result is the Reference Timer
                             ' Deltas are negated in this mode, so -30 s against a 120 s reference gives
                             ' 25.
-                            FirstDelta = myResult.Delta.TotalSeconds * -1
-                            TotalfromStart = FirstDelta / FirstResult.TimeSpan.TotalSeconds * 100
-                            LineOut &= TotalfromStart.ToString("0") & "%".PadRight(15)
+                            ElapsedSeconds = myResult.Delta.TotalSeconds * -1
+                            PercentOfTotal = ElapsedSeconds / ReferenceResult.TimeSpan.TotalSeconds * 100
+                            LineOut &= PercentOfTotal.ToString("0") & "%".PadRight(15)
                         End If
 
                         'Aligning the Identifier String Above with PadRight method of string class

@@ -55,8 +55,8 @@ Public Class Timer_Form
         ' keeps the mouse after MouseDown.
         If (e.Button And Windows.Forms.MouseButtons.Left) Then
             System.Windows.Forms.Application.DoEvents()
-            Dim NewPoint1 As New Point(e.X - moveStart.X, e.Y - moveStart.Y)
-            Me.Location = New Point(Me.Location.X + NewPoint1.X, Me.Location.Y + NewPoint1.Y)
+            Dim Offset As New Point(e.X - moveStart.X, e.Y - moveStart.Y)
+            Me.Location = New Point(Me.Location.X + Offset.X, Me.Location.Y + Offset.Y)
         End If
     End Sub
 
@@ -145,7 +145,7 @@ Public Class Timer_Form
 
         Dim IndexCount As Short = 0
 
-        Dim Timenow2 As DateTime = Now
+        Dim TimeNow As DateTime = Now
 
         ' Save current time to array
         TimeBreakdown(0) = CType(CurrentTime.Hours.ToString("00").Substring(0, 1), Short)
@@ -157,35 +157,35 @@ Public Class Timer_Form
         TimeBreakdown(6) = CType(CurrentTime.Milliseconds.ToString("000").Substring(0, 1), Short)
         TimeBreakdown(7) = CType(CurrentTime.Milliseconds.ToString("000").Substring(1, 1), Short)
 
-        For Each i As Short In TimeBreakdown
+        For Each Digit As Short In TimeBreakdown
             ' A digit is redrawn only when it changed, when the state is Stop, or when more than a
             ' second has passed since the last full refresh. This keeps most ticks from reloading
             ' every icon while still repainting everything about once per second.
-            If Not i = TimeBreakdownPrevious(IndexCount) Or Startup.TimerState = "Stop" Or Timenow2.Subtract(LastRefreshTime).TotalSeconds > 1 Then
+            If Not Digit = TimeBreakdownPrevious(IndexCount) Or Startup.TimerState = "Stop" Or TimeNow.Subtract(LastRefreshTime).TotalSeconds > 1 Then
                 Select Case GetFieldName(IndexCount)
                     Case "Hour1"
-                        Hour1_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Hour1_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                     Case "Hour2"
-                        Hour2_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Hour2_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                     Case "Min1"
-                        Min1_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Min1_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                     Case "Min2"
-                        Min2_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Min2_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                     Case "Sec1"
-                        Sec1_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Sec1_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                     Case "Sec2"
-                        Sec2_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Sec2_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                     Case "Dec1"
-                        Dec1_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Dec1_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                     Case "Dec2"
-                        Dec2_Pic.Image = GetIcon("StopWatch." & CStr(i) & ".ico")
+                        Dec2_Pic.Image = GetIcon("StopWatch." & CStr(Digit) & ".ico")
                 End Select
-                TimeBreakdownPrevious(IndexCount) = i
+                TimeBreakdownPrevious(IndexCount) = Digit
             End If
             IndexCount += 1S
         Next
 
-        If Timenow2 > LastRefreshTime.AddSeconds(1) Then LastRefreshTime = Now
+        If TimeNow > LastRefreshTime.AddSeconds(1) Then LastRefreshTime = Now
 
     End Sub
     ''' <summary>
@@ -195,14 +195,14 @@ Public Class Timer_Form
     ''' a background.
     ''' </summary>
     Private Function GetIcon(ByVal strIdentifier As String) As Bitmap
-        Dim streamReader1 As New System.IO.StreamReader(System.Reflection.Assembly.GetEntryAssembly().GetManifestResourceStream(strIdentifier))
-        Dim icon1 As New System.Drawing.Icon(streamReader1.BaseStream)
-        Dim bitmap1 As Bitmap = icon1.ToBitmap
-        bitmap1.MakeTransparent(Color.Magenta)
-        icon1.Dispose()
-        streamReader1.Close()
-        streamReader1 = Nothing
-        Return bitmap1
+        Dim IconReader As New System.IO.StreamReader(System.Reflection.Assembly.GetEntryAssembly().GetManifestResourceStream(strIdentifier))
+        Dim ClockIcon As New System.Drawing.Icon(IconReader.BaseStream)
+        Dim IconBitmap As Bitmap = ClockIcon.ToBitmap
+        IconBitmap.MakeTransparent(Color.Magenta)
+        ClockIcon.Dispose()
+        IconReader.Close()
+        IconReader = Nothing
+        Return IconBitmap
     End Function
     ''' <summary>
     ''' The index order must match the TimeBreakdown layout in UpdateTimer (0–1 hours, 2–3 minutes,
@@ -439,11 +439,11 @@ Public Class Timer_Form
     '                                  Pause_Timer
     ' ===================================================================================
     Friend Sub Pause_Timer()
-        Dim CompletionPortThreads1 As Short
-        Dim CompletionPortThreads2 As Short
-        Dim IndexCount As Short = 0
-        Dim IndexCompare As Short
-        IndexCompare = 25
+        Dim AvailableCompletionPortThreads As Short
+        Dim MaxCompletionPortThreads As Short
+        Dim AvailableWorkerThreads As Short = 0
+        Dim MaxWorkerThreads As Short
+        MaxWorkerThreads = 25
         ' The same call toggles the pause. Resuming only restarts the segment clock, because the
         ' earlier run time is already kept in PausedTime.
         If Me.IsPaused Then
@@ -455,9 +455,9 @@ Public Class Timer_Form
         Else
             Timer.Stop()
             Dim TimePause As Date = Now
-            Do While IndexCount <= IndexCompare - 1
-                System.Threading.ThreadPool.GetAvailableThreads(IndexCount, CompletionPortThreads1)
-                System.Threading.ThreadPool.GetMaxThreads(IndexCompare, CompletionPortThreads2)
+            Do While AvailableWorkerThreads <= MaxWorkerThreads - 1
+                System.Threading.ThreadPool.GetAvailableThreads(AvailableWorkerThreads, AvailableCompletionPortThreads)
+                System.Threading.ThreadPool.GetMaxThreads(MaxWorkerThreads, MaxCompletionPortThreads)
             Loop
             ' Pause_Timer spins here until the thread pool's available worker count reaches its
             ' maximum, that is, until no work item is still running on the pool. Only then does the
@@ -758,68 +758,68 @@ Public Class Timer_Form
 
     Public Sub BuildResultsList()
 
-        Const iCt As Int16 = 3S
+        Const LastDeltaPart As Int16 = 3S
 
         Dim intCount As Short, strDelta As String
-        Dim strDelta_(iCt) As Short
+        Dim Deltas(LastDeltaPart) As Short
         Dim bolMinus As Boolean = False
         Dim theItem As New System.Windows.Forms.ListViewItem
-        Dim LastTimestamp As New ResultTime
-        Dim StartingTimeStamp As ResultTime
-        For Each LastTimestamp In Startup.ResultsCollection
+        Dim RowResult As New ResultTime
+        Dim ReferenceResult As ResultTime
+        For Each RowResult In Startup.ResultsCollection
 
             intCount += 1S
             bolMinus = False
 
-            strDelta_(0) = CType(LastTimestamp.Delta.Hours, Short)
-            If strDelta_(0) < 0 Then
-                strDelta_(0) = CType(strDelta_(0) * -1, Int16)
+            Deltas(0) = CType(RowResult.Delta.Hours, Short)
+            If Deltas(0) < 0 Then
+                Deltas(0) = CType(Deltas(0) * -1, Int16)
                 bolMinus = True
             End If
-            strDelta_(1) = CType(LastTimestamp.Delta.Minutes, Short)
-            If strDelta_(1) < 0 Then
-                strDelta_(1) = CType(strDelta_(1) * -1, Int16)
+            Deltas(1) = CType(RowResult.Delta.Minutes, Short)
+            If Deltas(1) < 0 Then
+                Deltas(1) = CType(Deltas(1) * -1, Int16)
                 bolMinus = True
             End If
-            strDelta_(2) = CType(LastTimestamp.Delta.Seconds, Short)
-            If strDelta_(2) < 0 Then
-                strDelta_(2) = CType(strDelta_(2) * -1, Int16)
+            Deltas(2) = CType(RowResult.Delta.Seconds, Short)
+            If Deltas(2) < 0 Then
+                Deltas(2) = CType(Deltas(2) * -1, Int16)
                 bolMinus = True
             End If
-            strDelta_(3) = CType(LastTimestamp.Delta.Milliseconds, Short)
-            If strDelta_(3) < 0 Then
-                strDelta_(3) = CType(strDelta_(3) * -1, Int16)
+            Deltas(3) = CType(RowResult.Delta.Milliseconds, Short)
+            If Deltas(3) < 0 Then
+                Deltas(3) = CType(Deltas(3) * -1, Int16)
                 bolMinus = True
             End If
             ' The delta is shown with hours unpadded and two fraction digits taken from a
             ' four-digit millisecond string. For example, 456 ms gives "0456", which shows as
             ' "45". Negative TimeSpan components are made positive, and a single leading minus is
             ' added instead.
-            strDelta = strDelta_(0).ToString & ":" & strDelta_(1).ToString("00") & ":" & strDelta_(2).ToString("00") & "." & strDelta_(3).ToString("0000").Substring(1, 2)
+            strDelta = Deltas(0).ToString & ":" & Deltas(1).ToString("00") & ":" & Deltas(2).ToString("00") & "." & Deltas(3).ToString("0000").Substring(1, 2)
 
             If bolMinus = True Then strDelta = "-" & strDelta
 
             theItem = Startup.ResultsForm.ListView_Results.Items.Add(CStr(intCount))
             theItem.Tag = intCount
-            theItem.SubItems.Add(LastTimestamp.TimeSpan.Hours.ToString() & ":" & LastTimestamp.TimeSpan.Minutes.ToString("00") & ":" & LastTimestamp.TimeSpan.Seconds.ToString("00") & ":" & LastTimestamp.TimeSpan.Milliseconds.ToString("0000").Substring(1, 2))
+            theItem.SubItems.Add(RowResult.TimeSpan.Hours.ToString() & ":" & RowResult.TimeSpan.Minutes.ToString("00") & ":" & RowResult.TimeSpan.Seconds.ToString("00") & ":" & RowResult.TimeSpan.Milliseconds.ToString("0000").Substring(1, 2))
             ' Row 1 has no predecessor, so it gets no delta or percentage column.
             If Not theItem.Tag = 1S Then
                 theItem.SubItems.Add(strDelta)
                 If Startup.StopwatchMode = True Then
-                    StartingTimeStamp = CType(Startup.ResultsCollection(Startup.ResultsCollection.Count), ResultTime)
+                    ReferenceResult = CType(Startup.ResultsCollection(Startup.ResultsCollection.Count), ResultTime)
                     ' In stopwatch mode the percentage is this row's delta over the total time of
                     ' the newest entry. For example, a 30 s lap out of 120 s gives 25%. The format
                     ' "0" rounds to a whole number.
-                    theItem.SubItems.Add(((LastTimestamp.Delta.TotalSeconds / StartingTimeStamp.TimeSpan.TotalSeconds) * 100).ToString("0") & "%")
+                    theItem.SubItems.Add(((RowResult.Delta.TotalSeconds / ReferenceResult.TimeSpan.TotalSeconds) * 100).ToString("0") & "%")
                 Else
                     ' Countdown deltas are negative because the value falls, so they are negated
                     ' and divided by the first entry, which is the starting value. For example, a
                     ' 10:00 start and a lap at 8:00 give 120 / 600 = 20%.
-                    StartingTimeStamp = CType(Startup.ResultsCollection(1S), ResultTime)
-                    theItem.SubItems.Add((((LastTimestamp.Delta.TotalSeconds * -1) / StartingTimeStamp.TimeSpan.TotalSeconds) * 100).ToString("0") & "%")
+                    ReferenceResult = CType(Startup.ResultsCollection(1S), ResultTime)
+                    theItem.SubItems.Add((((RowResult.Delta.TotalSeconds * -1) / ReferenceResult.TimeSpan.TotalSeconds) * 100).ToString("0") & "%")
                 End If
             End If
-            Select Case LastTimestamp.Type
+            Select Case RowResult.Type
                 Case "Start"
                     theItem.BackColor = Startup.StartTimeColor
                 Case "Stop"
