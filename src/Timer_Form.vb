@@ -422,7 +422,7 @@ Public Class Timer_Form
         Startup.ResultsCollection = New Collection
         ' A countdown with a zero or negative start value stays stopped, and no Start result is
         ' recorded. A stopwatch always starts.
-        If Startup.StopwatchMode = True Or Startup.StopwatchMode = False And Startup.StartValue.TotalMilliseconds > TimeSpan.Zero.TotalMilliseconds Then
+        If Startup.StopwatchMode = True Or Startup.StopwatchMode = False And Startup.StartValue > TimeSpan.Zero Then
             Me.TimeStart = Now
             Timer.Start()
             Startup.TimerState = "Start"
